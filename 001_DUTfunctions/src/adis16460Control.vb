@@ -44,6 +44,7 @@ Public Class adis16460Control
         Else
             Value = Value And &HFFBS ' B2 = 0 DISABLE
         End If
+        Dut.WriteUnsigned(Reg("DECIMATE"), Value)
     End Sub
 
     ''' <summary>

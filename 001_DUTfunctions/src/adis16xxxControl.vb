@@ -31,6 +31,7 @@ Public Class adis16xxxControl
     Public Sub New(ByVal Reg As RegMapCollection, ByVal dutCom As IDutInterface, Optional ByVal cmdCollection As CommandCollection = Nothing)
         Dut = dutCom
         Me.Reg = Reg
+        If cmdCollection IsNot Nothing Then Me.cmdCollection = cmdCollection
     End Sub
 
     Public Property DefaultGyroScale() As Double

@@ -34,6 +34,7 @@ Public Class adis16xxxControl
     Public Sub New(Reg As RegMapCollection, dutCom As IDutInterface, Optional cmdCollection As CommandCollection = Nothing)
         Dut = dutCom
         Me.Reg = Reg
+        If cmdCollection IsNot Nothing Then Me.cmdCollection = cmdCollection
 
     End Sub
 
