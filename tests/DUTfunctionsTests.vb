@@ -122,6 +122,8 @@ Public Class PartClassTests
         Dut.WriteUnsigned(Reg("MSC_CTRL"), &H1FE)
         Call New adis16460Control(Reg, Dut).SetupDataReady(2, False, True)
         Assert.Equal(&HFFUI, Dut.ReadUnsigned(Reg("MSC_CTRL")))
+        Call New adis16460Control(Reg, Dut).SetupDataReady(2, False, False)
+        Assert.Equal(&HFEUI, Dut.ReadUnsigned(Reg("MSC_CTRL")))
     End Sub
 
     <Fact>

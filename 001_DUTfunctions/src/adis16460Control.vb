@@ -48,7 +48,7 @@ Public Class adis16460Control
     End Sub
 
     ''' <summary>
-    ''' dio and Enable are not used; only bit 0 of MSC_CTRL is set for polarity.
+    ''' dio and Enable are not used; only bit 0 of MSC_CTRL is set or cleared for polarity.
     ''' </summary>
     Public Overrides Sub SetupDataReady(ByVal dio As Integer, ByVal Enable As Boolean, ByVal Polarity As Boolean)
         'DataReady = DIO2 for this part.
@@ -56,8 +56,8 @@ Public Class adis16460Control
         'Polarity = 0 is active low; = 1 is active high.
 
         Dim Value As UInteger
-        Dim Mask As UInteger = &HFFS
-        ' Bits above 7 are cleared before the value is written back.
+        Dim Mask As UInteger = &HFES
+        ' Bit 0 and the bits above 7 are cleared before the value is written back.
         Value = Dut.ReadUnsigned(Reg("MSC_CTRL")) And Mask
         If Polarity Then
             Value = Value Or &H1S
