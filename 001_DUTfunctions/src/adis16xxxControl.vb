@@ -71,6 +71,9 @@ Public Class adis16xxxControl
             Reg("X_GYRO_OUT").Scale = newGyroScale
             Try
                 Reg("Y_GYRO_OUT").Scale = newGyroScale
+            Catch
+            End Try
+            Try
                 Reg("Z_GYRO_OUT").Scale = newGyroScale
             Catch
                 'ignore non-existant register on single axis product

@@ -75,10 +75,13 @@ Public Class adis16xxxControl
             sense_gain = regField / 4
             Dim Sc As Double = DefaultGyroScale * sense_gain
             Reg("X_GYRO_OUT").Scale = Sc
-            ' Y and Z may be missing from the map. Their failures are ignored, and X has already
-            ' been updated.
+            ' Y and Z may be missing from the map. Each failure is ignored on its own, and X has
+            ' already been updated.
             Try
                 Reg("Y_GYRO_OUT").Scale = Sc
+            Catch ex As Exception
+            End Try
+            Try
                 Reg("Z_GYRO_OUT").Scale = Sc
             Catch ex As Exception
             End Try
