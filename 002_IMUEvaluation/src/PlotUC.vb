@@ -29,7 +29,7 @@ Public Class PlotUC
         End Get
         Set(ByVal value As String)
             _ScaleUnitsText = value
-            lblTitle.Text = value
+            lblTitle.Text = _Title & " (" & value & ")"
         End Set
     End Property
 
@@ -265,6 +265,8 @@ Public Class PlotUC
         lblPkNeg.Text = (-1 * Ymax)
         lblScale2.Text = Ymax.ToString
 
+        BMG.Dispose()
+        BM.Dispose()
         BM = New Bitmap(PictureBox1.Width, PictureBox1.Height)
         BMG = Graphics.FromImage(BM)
         BMG.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.AntiAlias
@@ -331,6 +333,8 @@ Public Class PlotUC
         LBLGridSpacing.Text = Grid.HorizontalSpacingUnits.ToString
         lblScale2.Text = Ymax.ToString
 
+        BMG.Dispose()
+        BM.Dispose()
         BM = New Bitmap(PictureBox1.Width, PictureBox1.Height)
         BMG = Graphics.FromImage(BM)
         BMG.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.AntiAlias
@@ -409,6 +413,7 @@ Public Class PlotUC
         Dim ynew As Single
         Dim yprev As Single
         BMG.DrawLine(tmppen, xCounter, ptmax, xCounter, ptmin)
+        tmppen.Dispose()
 
         ' The erase also removed the grid in this column, so its pieces are drawn again here.
         If Grid.Visible Then
