@@ -177,11 +177,11 @@ Public Class adisFactoryCommands
         Dim regList As New List(Of RegDataU32)
         ' Digits above the lowest four go to DAY_MONTH and the lowest four go to YEAR, the
         ' layout GetCalDate reads. Values above 99999999 or below 0 make dec2bcd throw.
-        Dim yr As Integer = calDate \ 10000
-        Dim md As Integer = calDate Mod 10000
+        Dim day As Integer = calDate \ 10000
+        Dim year As Integer = calDate Mod 10000
         regList.Add(keyPair)
-        regList.Add(New RegDataU32(Reg("DAY_MONTH"), dec2bcd(yr)))
-        regList.Add(New RegDataU32(Reg("YEAR"), dec2bcd(md)))
+        regList.Add(New RegDataU32(Reg("DAY_MONTH"), dec2bcd(day)))
+        regList.Add(New RegDataU32(Reg("YEAR"), dec2bcd(year)))
         Dut.WriteUnsigned(regList)
     End Sub
 
