@@ -10,8 +10,6 @@ Public Class adis16460Control
 
     End Sub
 
-    Private _DefaultGyroScale As Double = 0
-
     Public Overrides Sub SetGyroScale()
        
     End Sub
@@ -63,7 +61,6 @@ Public Class adis16460Control
             Value = Value Or &H1S
         End If
 
-        Value = Value Or Value
         Dut.WriteUnsigned(Reg("MSC_CTRL"), Value)
 
     End Sub

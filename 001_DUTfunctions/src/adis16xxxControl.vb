@@ -187,7 +187,6 @@ Public Class adis16xxxControl
         Try
             cmdClass = cmdCollection.Item(cmdKey)
             Dim cmdReg As RegClass = Me.Reg.Item(cmdClass.RegLabel)
-            Dim longDelay As Boolean = (cmdClass.Delay > 500)
 
             Dut.WriteCommand(cmdReg, cmdClass)
 

@@ -222,8 +222,6 @@ Public Class adis16xxxControl
             cmd = cmdCollection.Item(cmdKey)
             Dim R As RegClass = Reg(cmd.RegLabel)
 
-            Dim largeDelay As Boolean = cmd.Delay > 500
-
             Dut.WriteCommand(R, cmd)
 
 
