@@ -93,10 +93,10 @@ Public Class adis16xxxControl
 
     Public Function GetCalDate() As Integer
 
-        Dim FR(1) As RegClass
-        FR(0) = Reg("DAY_MONTH")
-        FR(1) = Reg("YEAR")
-        Dim word() As UInt32 = Dut.ReadUnsigned(FR)
+        Dim regs(1) As RegClass
+        regs(0) = Reg("DAY_MONTH")
+        regs(1) = Reg("YEAR")
+        Dim word() As UInt32 = Dut.ReadUnsigned(regs)
         Dim day As Int32 = bcd2dec(word(0))
         Dim year As Int32 = bcd2dec(word(1))
         ' Either word with a nibble above 9 makes the whole date -1.
@@ -173,10 +173,10 @@ Public Class adis16xxxControl
     End Sub
 
     Public Function ReadEndurance() As UInt32
-        Dim FR(1) As RegClass
-        FR(0) = Reg("ENDURANCE_UPR")
-        FR(1) = Reg("ENDURANCE_LWR")
-        Dim Word() As UInt32 = Dut.ReadUnsigned(FR)
+        Dim regs(1) As RegClass
+        regs(0) = Reg("ENDURANCE_UPR")
+        regs(1) = Reg("ENDURANCE_LWR")
+        Dim Word() As UInt32 = Dut.ReadUnsigned(regs)
         ' Each half is assumed to fit in 16 bits. For example, 1 and 2 give &H00010002, which is
         ' 65538.
         Return (Word(0) << 16) Or Word(1)

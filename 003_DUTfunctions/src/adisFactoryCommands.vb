@@ -104,13 +104,13 @@ Public Class adisFactoryCommands
     End Sub
 
     Public Function ReadChecksum() As UInt32
-        Dim FR(1) As RegClass
+        Dim regs(1) As RegClass
 
         Me.UnlockKeyCode()
-        FR(0) = Reg("CHCKSUM_UPR")
-        FR(1) = Reg("CHCKSUM_LWR")
+        regs(0) = Reg("CHCKSUM_UPR")
+        regs(1) = Reg("CHCKSUM_LWR")
 
-        Dim Word() As UInt32 = Dut.ReadUnsigned(FR)
+        Dim Word() As UInt32 = Dut.ReadUnsigned(regs)
         Return (Word(0) << 16) Or Word(1)
     End Function
 
@@ -175,11 +175,11 @@ Public Class adisFactoryCommands
     End Sub
 
     Public Function ReadSignature() As UInt32
-        Dim FR(1) As RegClass
+        Dim regs(1) As RegClass
         Me.UnlockKeyCode()
-        FR(0) = Reg("SIGNATURE_UPR")
-        FR(1) = Reg("SIGNATURE_LWR")
-        Dim Word() As UInt32 = Dut.ReadUnsigned(FR)
+        regs(0) = Reg("SIGNATURE_UPR")
+        regs(1) = Reg("SIGNATURE_LWR")
+        Dim Word() As UInt32 = Dut.ReadUnsigned(regs)
         Return (Word(0) << 16) Or Word(1)
     End Function
 
